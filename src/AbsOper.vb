@@ -1,0 +1,3 @@
+Public Class AbsOper
+    Inherits AbsOperBase
+End Class
