@@ -33,11 +33,11 @@ Public Class ratioOper
 
         If compare.alwaysTrue Then
             compare.add(_str, "Since the fractional versions of the ratios are equal, the ratios are equivalent.", 1, "", "", False)
-            ' Example: +2:3=+4:6 gives 2:3$4:6.
-            compare.altAnswers.Add(_str.Replace("=", "$").TrimStart("+").Replace("$+", "$").Replace("=+", "="))
+            ' Example: +2:3=+4:6 gives 2:3=4:6.
+            compare.altAnswers.Add(_str.TrimStart("+").Replace("$+", "$").Replace("=+", "="))
         Else
             compare.add(_str.Replace("=", "$"), "Since the fractional versions of the ratios are not equal, the ratios are not equivalent.", 1, "", "", False)
-            compare.altAnswers.Add(_str.TrimStart("+").Replace("$+", "$").Replace("=+", "="))
+            compare.altAnswers.Add(_str.Replace("=", "$").TrimStart("+").Replace("$+", "$").Replace("=+", "="))
         End If
 
     End Function

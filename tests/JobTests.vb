@@ -29,7 +29,7 @@ Public Class JobTests
     Public Sub compareGivesBothOutcomes()
         Dim holder As StepHolder = New ratioOper("2:3=4:6").compare
         Assert.Equal({"(2)/(3)=4:6", "2/3=4:6", "2/3=(4)/(6)", "2/3=2/3", "2/3=2/3", "2:3=4:6"}, exprs(holder))
-        Assert.Equal({"2:3$4:6"}, holder.altAnswers)
-        Assert.Equal({"2:3=4:5"}, New ratioOper("2:3=4:5").compare.altAnswers)
+        Assert.Equal({"2:3=4:6"}, holder.altAnswers)
+        Assert.Equal({"2:3$4:5"}, New ratioOper("2:3=4:5").compare.altAnswers)
     End Sub
 End Class
