@@ -21,12 +21,12 @@ Public Class ratioOper
         Dim tEq As New EquationStr(_str)
         ' Expects a:b=c:d; endPoly holds the right side only while the left side's steps merge.
         compare.endPoly = "=" & tEq.rightSide.str
-        Dim tEquation As StepHolder = New ratioOper(tEq.leftSide.str).toFraction
-        compare.merge(tEquation)
+        Dim tFraction As StepHolder = New ratioOper(tEq.leftSide.str).toFraction
+        compare.merge(tFraction)
         compare.endPoly = ""
-        compare.startPoly = tEquation.last & "="
-        tEquation = New ratioOper(tEq.rightSide.str).toFraction
-        compare.merge(tEquation)
+        compare.startPoly = tFraction.last & "="
+        tFraction = New ratioOper(tEq.rightSide.str).toFraction
+        compare.merge(tFraction)
         compare.startPoly = ""
         compare.endPoly = ""
         compare.merge(New EquationOper(compare.last, "x", False, False, False, False).solve(False, False, False, False))
