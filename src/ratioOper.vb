@@ -37,7 +37,7 @@ Public Class ratioOper
             compare.altAnswers.Add(_str.TrimStart("+").Replace("$+", "$").Replace("=+", "="))
         Else
             compare.add(_str.Replace("=", "$"), "Since the fractional versions of the ratios are not equal, the ratios are not equivalent.", 1, "", "", False)
-            compare.altAnswers.Add(_str.Replace("=", "$").TrimStart("+").Replace("$+", "$").Replace("=+", "="))
+            compare.altAnswers.Add(_str.Replace("=", "$").TrimStart("+").Replace("$+", "$"))
         End If
 
     End Function
